@@ -1186,7 +1186,10 @@ Public Class frmMain
 
 		Dim processIdentity As Process = Process.GetCurrentProcess()
 		' 10485760 bytes is 10 * 1024 * 1024, a 10 MB working-set cap applied on every tick.
-		processIdentity.MaxWorkingSet = New IntPtr(10485760)
+		Try
+			processIdentity.MaxWorkingSet = New IntPtr(10485760)
+		Catch
+		End Try
 		UpdateNodes(reset)
 		timer.Start()
 	End Sub

@@ -282,7 +282,7 @@ Module modVars
         nextPointer = ipAdapterInfo.NextPointer
         ' The native list ends at a zero pointer, and each entry's NextPointer leads to the next
         ' one.
-        Do While nextPointer.ToInt32 <> 0
+        Do While nextPointer <> IntPtr.Zero
             ' read structure
             IPHelperWrapper.CopyMemoryIPAdapterInfoP(ipAdapterInfo, nextPointer, System.Runtime.InteropServices.Marshal.SizeOf(ipAdapterInfo))
 
@@ -320,7 +320,7 @@ Module modVars
         Dim tmpAddressList As IPAddrString = ipAdapterInfo.IPAddressList
         Dim nextPointer As IntPtr = tmpAddressList.NextPointer
         ' Further addresses hang off the first one through NextPointer, until a zero pointer.
-        Do While nextPointer.ToInt32 <> 0
+        Do While nextPointer <> IntPtr.Zero
             ' read structure
             IPHelperWrapper.CopyMemoryIPAddrString(tmpAddressList, nextPointer, System.Runtime.InteropServices.Marshal.SizeOf(tmpAddressList))
             Adapter.IPAddresses.Add(tmpAddressList.IPAddressString)
@@ -371,7 +371,7 @@ Module modVars
 
             ' enumerate remaining adapters
             nextPointer = ipAdapterInfo.NextPointer
-            Do While nextPointer.ToInt32 <> 0
+            Do While nextPointer <> IntPtr.Zero
 
                 ' read structure
                 IPHelperWrapper.CopyMemoryIPAdapterInfoP(ipAdapterInfo, nextPointer, System.Runtime.InteropServices.Marshal.SizeOf(ipAdapterInfo))
