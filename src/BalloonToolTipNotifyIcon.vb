@@ -7,38 +7,42 @@ Friend Class BalloonToolTipNotifyIcon
     Public Shared Sub DisplayBalloon(ByRef NotifyIcon As NotifyIcon, ByVal BalloonTitle As String, ByVal BaloonText As String, ByVal MessageType As BalloonMessageTypes)
         ' Acquire the HWND of the NotifyIcon control.
         Dim ThisType As Type, NotifyIconHWND As IntPtr, NotifyIconID As Integer, ReturnCode As Integer, NotifyIconData As New NOTIFYICONDATA
-        ThisType = GetType(NotifyIcon)
-        ' This reads the private fields "window" and "id" of NotifyIcon. If either name is absent,
-        ' GetField returns Nothing and the call throws.
-        NotifyIconHWND = CType(ThisType.GetField("window", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(NotifyIcon), NativeWindow).Handle
-        NotifyIconID = CInt(ThisType.GetField("id", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(NotifyIcon))
-        ' Create and Initialise a notify icon data structure.
-        With NotifyIconData
-            ' Populate the structure with the required information.
-            .szTip = ""
-            .dwState = 0
-            .dwStateMask = 0
-            .hIcon = New IntPtr(0)
-            .uCallbackMessage = New IntPtr(512)
-            ' The shell finds the icon by the pair hwnd and uID, so both must match the values
-            ' NotifyIcon registered.
-            .uID = NotifyIconID
-            .hwnd = NotifyIconHWND
-            .szInfo = BaloonText
-            .szInfoTitle = BalloonTitle
-            ' Set the flags to NIF_INFO (0x00000010) since we want to change just the 
-            ' balloon tooltip. This setting is important as it ensures that only the Balloon
-            ' is updated and not the tooltip.
-            .uFlags = NIF_INFO
-            ' cbSize tells the shell which structure layout it is given. It comes from the
-            ' marshaled size, not the managed one.
-            .cbSize = Marshal.SizeOf(NotifyIconData)
-            ' Set the tooltip icon to the appropriate value.
-            .dwInfoFlags = MessageType
-            .uTimeout = 5
-        End With
-        ' Call Shell_NotifyIcon to update the tooltip balloon.
-        ReturnCode = Shell_NotifyIconA(NIM_MODIFY, NotifyIconData)
+        ' Where the private fields or shell32 are missing, no balloon is shown.
+        Try
+            ThisType = GetType(NotifyIcon)
+            ' This reads the private fields "window" and "id" of NotifyIcon. If either name is absent,
+            ' GetField returns Nothing and the call throws.
+            NotifyIconHWND = CType(ThisType.GetField("window", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(NotifyIcon), NativeWindow).Handle
+            NotifyIconID = CInt(ThisType.GetField("id", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(NotifyIcon))
+            ' Create and Initialise a notify icon data structure.
+            With NotifyIconData
+                ' Populate the structure with the required information.
+                .szTip = ""
+                .dwState = 0
+                .dwStateMask = 0
+                .hIcon = New IntPtr(0)
+                .uCallbackMessage = New IntPtr(512)
+                ' The shell finds the icon by the pair hwnd and uID, so both must match the values
+                ' NotifyIcon registered.
+                .uID = NotifyIconID
+                .hwnd = NotifyIconHWND
+                .szInfo = BaloonText
+                .szInfoTitle = BalloonTitle
+                ' Set the flags to NIF_INFO (0x00000010) since we want to change just the 
+                ' balloon tooltip. This setting is important as it ensures that only the Balloon
+                ' is updated and not the tooltip.
+                .uFlags = NIF_INFO
+                ' cbSize tells the shell which structure layout it is given. It comes from the
+                ' marshaled size, not the managed one.
+                .cbSize = Marshal.SizeOf(NotifyIconData)
+                ' Set the tooltip icon to the appropriate value.
+                .dwInfoFlags = MessageType
+                .uTimeout = 5
+            End With
+            ' Call Shell_NotifyIcon to update the tooltip balloon.
+            ReturnCode = Shell_NotifyIconA(NIM_MODIFY, NotifyIconData)
+        Catch
+        End Try
     End Sub
     <Description("Hides any notification balloon associated with the specified NotifyIcon control.")> _
     Public Shared Sub HideBalloon(ByRef NotifyIcon As NotifyIcon)

@@ -13,7 +13,7 @@ Public Class frmAbout
 
         InitializeComponent()
 
-        lblVersion.Text = "Version " & Application.ProductVersion
+        lblVersion.Text = "Version " & My.Application.Info.Version.ToString()
     End Sub
 
     Private Sub InitializeComponent()

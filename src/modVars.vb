@@ -287,7 +287,7 @@ Module modVars
             IPHelperWrapper.CopyMemoryIPAdapterInfoP(ipAdapterInfo, nextPointer, System.Runtime.InteropServices.Marshal.SizeOf(ipAdapterInfo))
 
             If Not ipAdapterInfo.Description Is Nothing AndAlso ipAdapterInfo.Description <> "" AndAlso ipAdapterInfo.Description.Length > 10 Then
-                ReDim Preserve adapters(adapters.Length)
+                ReDim Preserve adapters(If(adapters Is Nothing, 0, adapters.Length))
                 adapters(adapters.Length - 1) = New Adapter(ipAdapterInfo.Description)
                 GetIPAddresses(adapters(adapters.Length - 1), ipAdapterInfo)
             End If
