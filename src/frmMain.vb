@@ -141,7 +141,11 @@ Public Class frmMain
 		bannerFont = New Font("Verdana", 16, FontStyle.Bold, GraphicsUnit.Point)
 
 		' Raise priority of this application/form
-		Process.GetCurrentProcess.PriorityClass = ProcessPriorityClass.High
+		' Only a privileged user may raise it under Linux.
+		Try
+			Process.GetCurrentProcess.PriorityClass = ProcessPriorityClass.High
+		Catch
+		End Try
 
 		GetOwnerAndOS()
 
