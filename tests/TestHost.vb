@@ -108,6 +108,7 @@ Friend Module TestHost
                  For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
                      f.Close()
                  Next
+                 mainForm = Nothing
              End Sub)
     End Sub
 
