@@ -112,8 +112,22 @@ Friend Module TestHost
              End Sub)
     End Sub
 
+    ''' <summary>
+    ''' Deletes every stored value; the keys stay, as Mono's registry keeps deleted keys cached.
+    ''' </summary>
     Friend Sub ClearSettings()
-        Registry.CurrentUser.DeleteSubKeyTree(AppRegKey, False)
+        ClearValues(Registry.CurrentUser.CreateSubKey(AppRegKey))
+    End Sub
+
+    Private Sub ClearValues(ByVal key As RegistryKey)
+        Using key
+            For Each name As String In key.GetValueNames()
+                key.DeleteValue(name)
+            Next
+            For Each name As String In key.GetSubKeyNames()
+                ClearValues(key.OpenSubKey(name, True))
+            Next
+        End Using
     End Sub
 
 End Module
