@@ -22,11 +22,11 @@ Friend Module TestHost
             mono_runtime_set_main_args(1, {New Uri(GetType(frmMain).Assembly.CodeBase).LocalPath})
             Dim ready As New Threading.ManualResetEvent(False)
             Dim loopThread As New Threading.Thread(Sub()
+                                                       ' A failure ends the run instead of waiting in an error dialog.
+                                                       Application.SetUnhandledExceptionMode(UnhandledExceptionMode.ThrowException)
                                                        _ui = New Control
                                                        _ui.Handle.ToString()
                                                        ready.Set()
-                                                       ' A failure ends the run instead of waiting in an error dialog.
-                                                       Application.SetUnhandledExceptionMode(UnhandledExceptionMode.ThrowException)
                                                        Application.Run()
                                                    End Sub)
             loopThread.IsBackground = True
