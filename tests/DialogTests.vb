@@ -22,18 +22,18 @@ Public Class DialogTests
         Dim options As frmOptions = ShowOptions()
         Try
             OnUI(Sub() options.rbnGigabytes.Checked = True)
-            Assert.Equal("Gigabytes", ReadUserRegValue(Settings, "DisplaySize"))
+            Assert.Equal("Gigabytes", Stored(Settings, "DisplaySize"))
             Assert.Equal("Gigabytes", showSize)
 
             reset = False
             OnUI(Sub() options.chkDisplayCPUInfo.Checked = False)
-            Assert.Equal("False", ReadUserRegValue(Settings, "DisplayCPUInfo"))
+            Assert.Equal("False", Stored(Settings, "DisplayCPUInfo"))
             Assert.False(showCPU)
             Assert.True(reset)
 
             OnUI(Sub() options.tbrOpacity.Value = 40)
             Run(options, "tbrOpacity_Scroll", Nothing, EventArgs.Empty)
-            Assert.Equal("40", ReadUserRegValue(Settings, "WindowOpacity"))
+            Assert.Equal("40", Stored(Settings, "WindowOpacity"))
             Assert.Equal(0.4, mainForm.Opacity, 2)
 
             OnUI(Sub() options.chkStartWithWindows.Checked = True)
@@ -42,7 +42,7 @@ Public Class DialogTests
             Assert.Equal("", ReadSystemRegValue(RunRegKey, RunValue))
 
             OnUI(Sub() options.chkTopMost.Checked = True)
-            Assert.Equal("True", ReadUserRegValue(Settings, "TopMost"))
+            Assert.Equal("True", Stored(Settings, "TopMost"))
             Assert.True(mainForm.TopMost)
         Finally
             DeleteSystemRegValue(RunRegKey, RunValue)
@@ -84,9 +84,9 @@ Public Class DialogTests
         Assert.True(wizard.IsDisposed)
         Dim popular As New Dictionary(Of String, String) From {{"DisplaySize", "Megabytes"}, {"ShowBalloons", "True"}, {"DisplayOSInfo", "False"}, {"DisplayOwnerInfo", "False"}, {"DisplayUptime", "True"}, {"DisplayCPUInfo", "True"}, {"ExcludeDrivesAandB", "True"}, {"WindowOpacity", "30"}, {"TopMost", "True"}}
         For Each value As KeyValuePair(Of String, String) In popular
-            Assert.Equal(value.Value, ReadUserRegValue(Settings, value.Key))
+            Assert.Equal(value.Value, Stored(Settings, value.Key))
         Next
-        Assert.Equal("False", ReadUserRegValue(AppRegKey, "FirstRun"))
+        Assert.Equal("False", Stored(AppRegKey, "FirstRun"))
     End Sub
 
 End Class

@@ -13,7 +13,7 @@ Public Class MainWindowTests
         StartMainForm()
 
         For Each name As String In {"ShowBalloons", "DisplayOSInfo", "DisplayOwnerInfo", "DisplayUptime", "DisplayMemoryInfo", "DisplayPagingFileInfo", "DisplayHardDrivesInfo", "DisplayCDRomDrivesInfo", "DisplayRemovableDrivesInfo", "ExcludeDrivesAandB", "DisplayNetworkInfo", "DisplayCPUInfo"}
-            Assert.Equal("True", ReadUserRegValue(Settings, name))
+            Assert.Equal("True", Stored(Settings, name))
         Next
         Assert.Equal("Kilobytes", showSize)
         For Each tag As String In {"OSName", "OSVersion", "OSServicePack", "Owner", "Organization", "Uptime", "Memory", "PagingFile", "CPU"}
@@ -54,7 +54,7 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub MemoryAndPagingFileShowLoadTotalAndAvailable()
-        WriteUserRegValue(Settings, "DisplaySize", "Megabytes")
+        Store(Settings, "DisplaySize", "Megabytes")
         StartMainForm()
 
         Dim memory As TreeNode = TopNode("Memory")
@@ -135,7 +135,7 @@ Public Class MainWindowTests
         OnUI(Sub() mainForm.mnuAlwaysOnTop.PerformClick())
 
         Assert.Equal(Not before, mainForm.TopMost)
-        Assert.Equal((Not before).ToString, ReadUserRegValue(Settings, "TopMost"))
+        Assert.Equal((Not before).ToString, Stored(Settings, "TopMost"))
     End Sub
 
     <Fact>
@@ -225,8 +225,8 @@ Public Class MainWindowTests
         OnUI(Sub() mainForm.mnuExit.PerformClick())
 
         Assert.True(mainForm.IsDisposed)
-        Assert.Equal("123", ReadUserRegValue(Settings & "\frmMain", "Left"))
-        Assert.Equal("45", ReadUserRegValue(Settings & "\frmMain", "Top"))
+        Assert.Equal("123", Stored(Settings & "\frmMain", "Left"))
+        Assert.Equal("45", Stored(Settings & "\frmMain", "Top"))
     End Sub
 
     <Fact>
@@ -237,8 +237,8 @@ Public Class MainWindowTests
         Dim profiled As Process = Nothing
         Try
             StartMainForm()
-            WriteUserRegValue(AppRegKey, "File", script)
-            Dim message As Message = Message.Create(mainForm.Handle, Convert.ToInt32(ReadUserRegValue(AppRegKey, "msgID")), IntPtr.Zero, IntPtr.Zero)
+            Store(AppRegKey, "File", script)
+            Dim message As Message = Message.Create(mainForm.Handle, Convert.ToInt32(Stored(AppRegKey, "msgID")), IntPtr.Zero, IntPtr.Zero)
 
             Run(mainForm, "WndProc", message)
 

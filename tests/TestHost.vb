@@ -113,10 +113,25 @@ Friend Module TestHost
     End Sub
 
     ''' <summary>
-    ''' Deletes every stored value; the keys stay, as Mono's registry keeps deleted keys cached.
+    ''' The window thread reads the registry too (frmMain's WndProc reads msgID on every message),
+    ''' and Mono's registry loses track of a key that two threads open and close at once, so the
+    ''' tests reach the stored settings through that thread as well.
+    ''' </summary>
+    Friend Function Stored(ByVal keyName As String, ByVal valueName As String) As String
+        Dim value As String = Nothing
+        OnUI(Sub() value = ReadUserRegValue(keyName, valueName))
+        Return value
+    End Function
+
+    Friend Sub Store(ByVal keyName As String, ByVal valueName As String, ByVal value As String)
+        OnUI(Sub() WriteUserRegValue(keyName, valueName, value))
+    End Sub
+
+    ''' <summary>
+    ''' Deletes every stored value.
     ''' </summary>
     Friend Sub ClearSettings()
-        ClearValues(Registry.CurrentUser.CreateSubKey(AppRegKey))
+        OnUI(Sub() ClearValues(Registry.CurrentUser.CreateSubKey(AppRegKey)))
     End Sub
 
     Private Sub ClearValues(ByVal key As RegistryKey)
