@@ -116,7 +116,6 @@ Public Class MainWindowTests
     <Fact>
     Public Sub ADeviceChangeRebuildsTheTreeOnTheNextTick()
         StartMainForm()
-        showBalloons = False
         nodeHardDriveSpace = Nothing
 
         Run(mainForm, "timerCheckDevices_Tick", Nothing, EventArgs.Empty)
