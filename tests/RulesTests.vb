@@ -70,10 +70,11 @@ Public Class RulesTests
                 Assert.Equal(child.Id, OpenForm(Of frmProfile)().cpuProfile.Process.Id)
 
                 Dim captions As New List(Of String)
-                Answer(Sub() Run(mainForm, "mnuProfileItem_Click", New MenuItem("sleep - PID: " & child.Id), EventArgs.Empty), Sub(box)
-                                                                                                                               captions.Add(box.Text)
-                                                                                                                               box.Close()
-                                                                                                                           End Sub)
+                Dim closeBox As Action(Of Form) = Sub(box)
+                                                      captions.Add(box.Text)
+                                                      box.Close()
+                                                  End Sub
+                Answer(Sub() Run(mainForm, "mnuProfileItem_Click", New MenuItem("sleep - PID: " & child.Id), EventArgs.Empty), closeBox)
                 Assert.Equal({"Error"}, captions)
             Finally
                 child.Kill()
