@@ -109,8 +109,8 @@ Partial Public Class CPUProfile
             ' A failed read is taken to mean the instance name moved. The counter is rebuilt from
             ' a fresh lookup and the read is retried once. If that also fails, the newest slot is
             ' set to zero.
-            _performanceCounter = New PerformanceCounter("Process", "% Processor Time", Me.GetInstance())
             Try
+                _performanceCounter = New PerformanceCounter("Process", "% Processor Time", Me.GetInstance())
                 Array.Copy(_data, 0, _data, 1, _data.Length - 1)
                 _data(0) = _performanceCounter.NextValue
             Catch

@@ -161,6 +161,43 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub TheProfileOfANewProcessShowsItsExitAndTheProgramGoesOn()
+        ' The script exits after the profile's two-second tick and before the graph's instance
+        ' check at two and a half seconds, which drops the graph's counter, so the graph's next
+        ' read fails.
+        Dim script As String = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(script, "#!/bin/sh" & vbLf & "sleep 2.2" & vbLf)
+        Process.Start("chmod", "+x " & script).WaitForExit()
+        Try
+            StartMainForm()
+            Run(mainForm, "contextMenu_Popup", Nothing, EventArgs.Empty)
+            Dim item As MenuItem = mainForm.mnuProfile.MenuItems.Cast(Of MenuItem).Last()
+
+            ' The file dialog is answered as a user would: the file's name typed in, then Open.
+            Answer(Sub() item.PerformClick(), Sub(dialog)
+                                                  dialog.Controls.OfType(Of ComboBox).Single(Function(c) c.Text = "").Text = script
+                                                  dialog.Controls.OfType(Of Button).Single(Function(b) b.Text = "Open").PerformClick()
+                                              End Sub)
+            Dim profile As frmProfile = OpenForm(Of frmProfile)()
+            Assert.Equal("Running...", profile.lblProcessStatus.Text)
+
+            ' The window thread's message loop runs on past the process's exit.
+            OnUI(Sub()
+                     Dim until As Date = Now.AddSeconds(4)
+                     Do While Now < until
+                         Application.DoEvents()
+                         Threading.Thread.Sleep(10)
+                     Loop
+                 End Sub)
+
+            Assert.False(mainForm.IsDisposed)
+            Assert.Equal("Process exited!", profile.lblProcessStatus.Text)
+        Finally
+            IO.File.Delete(script)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub CloseAProcessFindsTheProcessOfTheCaption()
         Using child As Process = Process.Start("sleep", "30")
             StartMainForm()
