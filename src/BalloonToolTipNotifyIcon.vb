@@ -97,9 +97,9 @@ Friend Class BalloonToolTipNotifyIcon
         Public Event BalloonShown()
         Protected Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
             With m
-                ' The shell reports balloon events in LParam of the icon's callback message.
-                ' Values that match no case fall through untouched.
-                Select Case .LParam.ToInt32()
+                ' The shell reports balloon events in LParam of the icon's callback message. Other
+                ' messages and values that match no case fall through untouched.
+                Select Case If(.Msg = WM_TRAYMOUSEMESSAGE, .LParam.ToInt64(), 0)
                     ' Depending on the given message raise the appropriate event.
                     Case NIN_BALLOONHIDE
                         RaiseEvent BalloonHidden()
@@ -123,6 +123,7 @@ Friend Class BalloonToolTipNotifyIcon
     End Enum
 #End Region
     Private Const WM_USER As Long = &H400
+    Private Const WM_TRAYMOUSEMESSAGE As Long = WM_USER + &H400 ' the callback message NotifyIcon registers.
     Private Const NIF_MESSAGE As Integer = &H1  ' message is valid.
     Private Const NIF_ICON As Integer = &H2  ' hIcon is valid.
     Private Const NIF_STATE As Integer = &H8 ' state is valid.

@@ -71,11 +71,15 @@ Partial Public Class CPUProfile
                 For j As Integer = 0 To processes.Count - 1
                     ' Orders same-named processes by start time, earliest first, so each process's
                     ' position can be turned into a counter instance suffix.
-                    If (CType(processes(j), Process)).StartTime > nextProcess.StartTime Then
-                        processes.Insert(processes.IndexOf(processes(j)), nextProcess)
-                        added = True
-                        Exit For
-                    End If
+                    ' One whose start time can't be read is compared with no other and goes last.
+                    Try
+                        If (CType(processes(j), Process)).StartTime > nextProcess.StartTime Then
+                            processes.Insert(processes.IndexOf(processes(j)), nextProcess)
+                            added = True
+                            Exit For
+                        End If
+                    Catch
+                    End Try
                 Next
                 If Not added Then processes.Add(nextProcess)
             Next
@@ -91,6 +95,10 @@ Partial Public Class CPUProfile
                 End If
             Next
         Catch
+        Finally
+            For Each listed As Process In processes
+                listed.Dispose()
+            Next
         End Try
         Return Nothing
     End Function
@@ -100,19 +108,21 @@ Partial Public Class CPUProfile
 #Region "Events"
 
     Private Sub timer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles timer.Tick
+        ' Shifts the history one slot right, so index 0 always holds the newest sample and the
+        ' oldest is dropped.
+        Array.Copy(_data, 0, _data, 1, _data.Length - 1)
         Try
-            ' Shifts the history one slot right, so index 0 always holds the newest sample and the
-            ' oldest is dropped.
-            Array.Copy(_data, 0, _data, 1, _data.Length - 1)
-            _data(0) = _performanceCounter.NextValue
+            ' The counter adds up the time on every processor, so it is divided by their count to
+            ' stay within the graph's 100 percent.
+            _data(0) = _performanceCounter.NextValue / Environment.ProcessorCount
         Catch
             ' A failed read is taken to mean the instance name moved. The counter is rebuilt from
             ' a fresh lookup and the read is retried once. If that also fails, the newest slot is
             ' set to zero.
             Try
+                If Not _performanceCounter Is Nothing Then _performanceCounter.Dispose()
                 _performanceCounter = New PerformanceCounter("Process", "% Processor Time", Me.GetInstance())
-                Array.Copy(_data, 0, _data, 1, _data.Length - 1)
-                _data(0) = _performanceCounter.NextValue
+                _data(0) = _performanceCounter.NextValue / Environment.ProcessorCount
             Catch
                 _data(0) = 0.0
             End Try
@@ -122,12 +132,14 @@ Partial Public Class CPUProfile
 
     Private Sub CPUProfile_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         If Not _gradient Is Nothing Then _gradient.Dispose()
-        _rectangle = New Rectangle(CInt(Me.CreateGraphics.MeasureString("100 %", Me.Font).Width + 5), 10, Me.Width - 50, Me.Height - 20)
-        _gradient = New LinearGradientBrush(_rectangle, Color.FromArgb(176, Color.Red), Color.FromArgb(176, Color.Blue), LinearGradientMode.Vertical)
+        Using g As Graphics = Me.CreateGraphics
+            _rectangle = New Rectangle(CInt(g.MeasureString("100 %", Me.Font).Width + 5), 10, Me.Width - 50, Me.Height - 20)
+        End Using
         Try
-            ' Resizing discards the collected history. The Try guards against a plot width too
-            ' small to give a valid array bound.
+            ' Resizing discards the collected history. The Try guards against a plot too small to
+            ' give a valid array bound or a brush.
             ReDim _data(CInt(_rectangle.Width / _theWidth))
+            _gradient = New LinearGradientBrush(_rectangle, Color.FromArgb(176, Color.Red), Color.FromArgb(176, Color.Blue), LinearGradientMode.Vertical)
         Catch
 
         End Try
@@ -198,6 +210,8 @@ Partial Public Class CPUProfile
 
             'Fill primary region with gradient brush
             e.Graphics.FillRegion(_gradient, Regional)
+            Regional.Dispose()
+            Graphic.Dispose()
 
             'Draw outline of primary graph
             e.Graphics.DrawLines(Pens.Red, gpoints)

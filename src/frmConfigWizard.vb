@@ -35,6 +35,7 @@ Partial Class frmConfigWizard
         blend.Positions(1) = 0.25F
         blend.Positions(2) = 1.0F
 
+        If Not linearGradient Is Nothing Then linearGradient.Dispose()
         ' The two Color arguments only satisfy the constructor. Assigning InterpolationColors
         ' replaces them with the three-stop blend. The rectangle is taken from picBanner.Bounds
         ' now, so the gradient does not follow later size changes.

@@ -31,6 +31,7 @@ Public Class frmMain
 		blend.Positions(1) = 0.25F
 		blend.Positions(2) = 1.0F
 
+		If Not linearGradient Is Nothing Then linearGradient.Dispose()
 		' The two colours passed here are replaced by InterpolationColors on the next line.
 		linearGradient = New Drawing2D.LinearGradientBrush(picBanner.Bounds, New Color(), New Color(), Drawing2D.LinearGradientMode.Vertical)
 		linearGradient.InterpolationColors = blend
@@ -46,7 +47,9 @@ Public Class frmMain
 		e.Graphics.FillRectangle(linearGradient, picBanner.Bounds)
 
 		' Draw PCS2005 Icon
-		e.Graphics.DrawIcon(New Icon(Me.Icon, 16, 16), 3, 3)
+		Using bannerIcon As New Icon(Me.Icon, 16, 16)
+			e.Graphics.DrawIcon(bannerIcon, 3, 3)
+		End Using
 		Try
 			' If reading the machine name throws, the title is drawn without it.
 			e.Graphics.DrawString("PCSummarizer 2005 on " + Environment.MachineName, tvwMain.Font, SystemBrushes.ActiveCaptionText, 20, 4)
@@ -338,12 +341,16 @@ Public Class frmMain
 				Else
 					For k = 0 To mySortedList.Count - 1
 						' Instances of one name are kept ordered by start time, oldest first. A
-						' new instance goes in front of the first one that started later.
-						If DirectCast(mySortedList.Item(k), System.Diagnostics.Process).StartTime > myProcesses(start).StartTime Then
-							mySortedList.Insert(mySortedList.IndexOf(mySortedList(k)), myProcesses(start))
-							processFound = True
-							Exit For
-						End If
+						' new instance goes in front of the first one that started later. One whose
+						' start time can't be read is compared with no other and goes last.
+						Try
+							If DirectCast(mySortedList.Item(k), System.Diagnostics.Process).StartTime > myProcesses(start).StartTime Then
+								mySortedList.Insert(mySortedList.IndexOf(mySortedList(k)), myProcesses(start))
+								processFound = True
+								Exit For
+							End If
+						Catch
+						End Try
 					Next
 
 					If Not processFound Then mySortedList.Add(myProcesses(start))
@@ -407,6 +414,7 @@ Public Class frmMain
 						' Process.Start returns Nothing when no new process is started, for
 						' example when an existing one handles the file.
 						If Not newProcess Is Nothing AndAlso Not newProcess.HasExited Then
+							profileForm.Dispose()
 							profileForm = New frmProfile
 							profileForm.cpuProfile.Process = newProcess
 							profileForm.Show()
@@ -1280,6 +1288,7 @@ Public Class frmMain
 		isDragging = False
 
 		Dim formHeight As Double, formWidth As Double
+		Dim treeGraphics As Graphics = tvwMain.CreateGraphics
 
 		' Height is one ItemHeight per top-level node and per child of an expanded node, plus two
 		' more rows. For example, 8 nodes, one expanded with 2 children, and ItemHeight 16 give (8
@@ -1289,20 +1298,21 @@ Public Class frmMain
 
 			' Width is the widest measured caption plus four indents. The tree does not scroll, so
 			' the form must be big enough to show every row.
-			If formWidth < tvwMain.CreateGraphics.MeasureString(tvwMain.Nodes(i).Text, tvwMain.Font).Width + (tvwMain.Indent * 4) Then
-				formWidth = Convert.ToInt32(tvwMain.CreateGraphics.MeasureString(tvwMain.Nodes(i).Text, tvwMain.Font).Width) + (tvwMain.Indent * 4)
+			If formWidth < treeGraphics.MeasureString(tvwMain.Nodes(i).Text, tvwMain.Font).Width + (tvwMain.Indent * 4) Then
+				formWidth = Convert.ToInt32(treeGraphics.MeasureString(tvwMain.Nodes(i).Text, tvwMain.Font).Width) + (tvwMain.Indent * 4)
 			End If
 
 			If tvwMain.Nodes(i).IsExpanded Then
 				For j As Integer = 0 To tvwMain.Nodes(i).GetNodeCount(False) - 1
-					If formWidth < tvwMain.CreateGraphics.MeasureString(tvwMain.Nodes(i).Nodes(j).Text, tvwMain.Font).Width + (tvwMain.Indent * 4) Then
-						formWidth = Convert.ToInt32(tvwMain.CreateGraphics.MeasureString(tvwMain.Nodes(i).Nodes(j).Text, tvwMain.Font).Width) + (tvwMain.Indent * 4)
+					If formWidth < treeGraphics.MeasureString(tvwMain.Nodes(i).Nodes(j).Text, tvwMain.Font).Width + (tvwMain.Indent * 4) Then
+						formWidth = Convert.ToInt32(treeGraphics.MeasureString(tvwMain.Nodes(i).Nodes(j).Text, tvwMain.Font).Width) + (tvwMain.Indent * 4)
 					End If
 
 					formHeight += tvwMain.ItemHeight
 				Next
 			End If
 		Next i
+		treeGraphics.Dispose()
 
 		formHeight += tvwMain.ItemHeight * 2
 		Me.Height = Convert.ToInt32(formHeight)

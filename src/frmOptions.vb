@@ -56,6 +56,7 @@ Public Class frmOptions
         ' 12 pixels from the top, and it fades back to the start color at the bottom edge.
         blend.Positions(1) = 0.25F
         blend.Positions(2) = 1.0F
+        If Not linearGradient Is Nothing Then linearGradient.Dispose()
         ' Bounds are in the parent's coordinates; they match the banner's own area only because it
         ' is docked at (0, 0). The two Nothing colors are replaced by InterpolationColors on the
         ' next line.

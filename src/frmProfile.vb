@@ -88,7 +88,7 @@ Public Class frmProfile
         End Try
         Try
             ' WorkingSet is in bytes, so 2,097,152 bytes shows as "2,048.00 KB".
-            lblMemoryUsage.Text = (p.WorkingSet / 1024).ToString("#,##0.00") & " KB"
+            lblMemoryUsage.Text = (p.WorkingSet64 / 1024).ToString("#,##0.00") & " KB"
         Catch
         End Try
         Try

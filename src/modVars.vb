@@ -217,6 +217,9 @@ Module modVars
         ' computer
 
         If Not cpuCounters Is Nothing Then
+            For i As Integer = 0 To cpuCounters.Length - 1
+                cpuCounters(i).Dispose()
+            Next
             System.Array.Clear(cpuCounters, 0, cpuCounters.Length)
             cpuCounters = Nothing
             System.Array.Clear(nodeCPU, 0, nodeCPU.Length)

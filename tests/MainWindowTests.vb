@@ -161,6 +161,26 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub TheProfileShowsAWorkingSetOverTwoGigabytes()
+        ' Every page of these blocks is written, so this process's working set passes 2 GB.
+        Dim blocks()() As Byte = {New Byte(1099999999) {}, New Byte(1099999999) {}}
+        For Each block As Byte() In blocks
+            For i As Integer = 0 To block.Length - 1 Step 4096
+                block(i) = 1
+            Next
+        Next
+        StartMainForm()
+        Run(mainForm, "contextMenu_Popup", Nothing, EventArgs.Empty)
+        Dim item As MenuItem = mainForm.mnuProfile.MenuItems.Cast(Of MenuItem).Single(Function(m) m.Text.Contains(" - PID: " & Process.GetCurrentProcess().Id & " "))
+
+        OnUI(Sub() item.PerformClick())
+
+        Dim profile As frmProfile = OpenForm(Of frmProfile)()
+        Assert.InRange(Double.Parse(profile.lblMemoryUsage.Text.Replace(" KB", "")), 2097152.0, Double.MaxValue)
+        GC.KeepAlive(blocks)
+    End Sub
+
+    <Fact>
     Public Sub TheProfileOfANewProcessShowsItsExitAndTheProgramGoesOn()
         ' The script exits after the profile's two-second tick and before the graph's instance
         ' check at two and a half seconds, which drops the graph's counter, so the graph's next
