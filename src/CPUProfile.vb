@@ -17,13 +17,13 @@ Partial Public Class CPUProfile
         _gradient = New LinearGradientBrush(_rectangle, Color.FromArgb(176, Color.Red), Color.FromArgb(176, Color.Blue), LinearGradientMode.Vertical)
         ' The upper bound is the plot width divided by the point spacing, so there is one more
         ' sample than that. The default 296 by 152 control gives a width of 246 and 124 samples.
-        ReDim _data(CInt(_rectangle.Width / _theWidth))
+        ReDim _data(CInt(_rectangle.Width / _pointSpacing))
     End Sub
 
     Private _process As Process
     Private _data() As Double
     Private _performanceCounter As PerformanceCounter
-    Private _theWidth As Integer = 2
+    Private _pointSpacing As Integer = 2
     Private _gradient As LinearGradientBrush
     Private _rectangle As Rectangle
 
@@ -46,17 +46,17 @@ Partial Public Class CPUProfile
         Get
             Try
                 Dim total As Double
-                Dim datanum As Integer
+                Dim sampleCount As Integer
                 For Each number As Double In Me._data
                     ' Zero samples are skipped, so unfilled history and fully idle seconds do not
                     ' pull the average down. With no non-zero sample the result is 0.
                     If number <> 0 Then
                         total += number
-                        datanum += 1
+                        sampleCount += 1
                     End If
                 Next
-                If datanum = 0 Then Return 0.0
-                Return total / datanum
+                If sampleCount = 0 Then Return 0.0
+                Return total / sampleCount
             Catch
                 Return 0.0
             End Try
@@ -73,7 +73,7 @@ Partial Public Class CPUProfile
                     ' position can be turned into a counter instance suffix.
                     ' One whose start time can't be read is compared with no other and goes last.
                     Try
-                        If (CType(processes(j), Process)).StartTime > nextProcess.StartTime Then
+                        If CType(processes(j), Process).StartTime > nextProcess.StartTime Then
                             processes.Insert(processes.IndexOf(processes(j)), nextProcess)
                             added = True
                             Exit For
@@ -86,7 +86,7 @@ Partial Public Class CPUProfile
             ' The earliest process takes the bare name, and later ones get "#1", "#2" and so on.
             ' Nothing is returned if the process is not found or any lookup fails.
             For i As Integer = 0 To processes.Count - 1
-                If (CType(processes(i), Process)).Id = _process.Id Then
+                If CType(processes(i), Process).Id = _process.Id Then
                     If i = 0 Then
                         Return _process.ProcessName
                     Else
@@ -138,7 +138,7 @@ Partial Public Class CPUProfile
         Try
             ' Resizing discards the collected history. The Try guards against a plot too small to
             ' give a valid array bound or a brush.
-            ReDim _data(CInt(_rectangle.Width / _theWidth))
+            ReDim _data(CInt(_rectangle.Width / _pointSpacing))
             _gradient = New LinearGradientBrush(_rectangle, Color.FromArgb(176, Color.Red), Color.FromArgb(176, Color.Blue), LinearGradientMode.Vertical)
         Catch
 
@@ -152,17 +152,11 @@ Partial Public Class CPUProfile
             e.Graphics.FillRectangle(Brushes.Black, _rectangle)
 
             'Section Lines
-            Dim SectionLines As Single = _rectangle.Top
-            Dim divisionHeight As Single = _rectangle.Bottom
-            Dim secLine As Single
-            For secLine = SectionLines To divisionHeight Step CSng(_rectangle.Height / 10)
-                e.Graphics.DrawLine(Pens.DarkGreen, _rectangle.Left, secLine, _rectangle.Right, secLine)
+            For lineY As Single = _rectangle.Top To _rectangle.Bottom Step CSng(_rectangle.Height / 10)
+                e.Graphics.DrawLine(Pens.DarkGreen, _rectangle.Left, lineY, _rectangle.Right, lineY)
             Next
-            Dim Divider2 As Single = _rectangle.Left
-            Dim divisionWidth As Single = _rectangle.Right
-            Dim divWidth As Single
-            For divWidth = Divider2 To divisionWidth Step CSng(_rectangle.Width / 25)
-                e.Graphics.DrawLine(Pens.DarkGreen, divWidth, _rectangle.Top, divWidth, _rectangle.Bottom)
+            For lineX As Single = _rectangle.Left To _rectangle.Right Step CSng(_rectangle.Width / 25)
+                e.Graphics.DrawLine(Pens.DarkGreen, lineX, _rectangle.Top, lineX, _rectangle.Bottom)
             Next
 
             e.Graphics.SmoothingMode = SmoothingMode.AntiAlias
@@ -177,44 +171,44 @@ Partial Public Class CPUProfile
             Loop While t <= 100.0F
 
             'Create graph points
-            Dim gpoints(CType(UBound(_data) + 2, Integer)) As Point
+            Dim graphPoints(UBound(_data) + 2) As Point
             Dim i As Integer
             For i = 0 To UBound(_data)
                 If i = 0 Then
-                    gpoints(0).X = _rectangle.Left
-                    gpoints(i).Y = _rectangle.Bottom
+                    graphPoints(0).X = _rectangle.Left
+                    graphPoints(0).Y = _rectangle.Bottom
                 End If
-                gpoints(i + 1).X = _rectangle.Left + CInt(_theWidth * i)
+                graphPoints(i + 1).X = _rectangle.Left + _pointSpacing * i
                 ' Values are scaled against the plot height. At the default height of 132, 50
                 ' percent sits 66 pixels above the bottom.
-                gpoints(i + 1).Y = _rectangle.Bottom - CInt(_data(i) * _rectangle.Height / 100)
+                graphPoints(i + 1).Y = _rectangle.Bottom - CInt(_data(i) * _rectangle.Height / 100)
                 If i = UBound(_data) Then
-                    gpoints(i + 2).X = _rectangle.Right
-                    gpoints(i + 2).Y = _rectangle.Bottom
+                    graphPoints(i + 2).X = _rectangle.Right
+                    graphPoints(i + 2).Y = _rectangle.Bottom
                 End If
             Next
 
             'Create point types
-            Dim types(UBound(gpoints)) As Byte
+            Dim types(UBound(graphPoints)) As Byte
             Dim j As Integer
             For j = 0 To UBound(types)
                 ' Type 1 marks every point as a straight line segment.
-                types(j) = CByte(1)
+                types(j) = 1
             Next
 
             'Create graphic path for gradient fill
-            Dim Graphic As New GraphicsPath(gpoints, types)
+            Dim graphPath As New GraphicsPath(graphPoints, types)
 
             'Create region of shape defined by primary graphics path for gradient fill
-            Dim Regional As New Region(Graphic)
+            Dim graphRegion As New Region(graphPath)
 
             'Fill primary region with gradient brush
-            e.Graphics.FillRegion(_gradient, Regional)
-            Regional.Dispose()
-            Graphic.Dispose()
+            e.Graphics.FillRegion(_gradient, graphRegion)
+            graphRegion.Dispose()
+            graphPath.Dispose()
 
             'Draw outline of primary graph
-            e.Graphics.DrawLines(Pens.Red, gpoints)
+            e.Graphics.DrawLines(Pens.Red, graphPoints)
 
         Catch
         End Try
@@ -224,7 +218,7 @@ Partial Public Class CPUProfile
         If Not _gradient Is Nothing Then _gradient.Dispose()
         _rectangle = New Rectangle(CInt(Me.CreateGraphics.MeasureString("100 %", Me.Font).Width + 5), 10, Me.Width - 50, Me.Height - 20)
         _gradient = New LinearGradientBrush(_rectangle, Color.FromArgb(176, Color.Red), Color.FromArgb(176, Color.Blue), LinearGradientMode.Vertical)
-        ReDim _data(CInt(_rectangle.Width / _theWidth))
+        ReDim _data(CInt(_rectangle.Width / _pointSpacing))
         Me.Refresh()
     End Sub
 
