@@ -108,7 +108,7 @@ Public Class frmProfile
         Catch
         End Try
         Try
-            lblAverageCPUUsage.Text = (cpuProfile.AverageCPU).ToString("#,##0.00") & " %"
+            lblAverageCPUUsage.Text = cpuProfile.AverageCPU.ToString("#,##0.00") & " %"
         Catch
         End Try
         Try
@@ -185,23 +185,23 @@ Public Class frmProfile
                     WriteUserRegValue(AppRegKey & "\Settings\" & Me.Name, "Top", Me.Top.ToString)
                     WriteUserRegValue(AppRegKey & "\Settings\" & Me.Name, "Left", Me.Left.ToString)
                 End If
-            Catch error_ As Exception
+            Catch ex As Exception
             End Try
         ElseIf parent.GetType.ToString = "System.Windows.Forms.TrackBar" Then
             Try
                 Dim trk As System.Windows.Forms.TrackBar = CType(parent, TrackBar)
                 WriteUserRegValue(AppRegKey & "\Settings\" & trk.Name, "Value", trk.Value.ToString)
-            Catch error_ As Exception
+            Catch ex As Exception
             End Try
         ElseIf parent.GetType.ToString = "System.Windows.Forms.CheckBox" Then
             Try
                 Dim chk As System.Windows.Forms.CheckBox = CType(parent, CheckBox)
                 WriteUserRegValue(AppRegKey & "\Settings\" & chk.Name, "Checked", chk.Checked.ToString)
-            Catch error_ As Exception
+            Catch ex As Exception
             End Try
         End If
-        For Each parentCtrl As Control In parent.Controls
-            SaveSettings(parentCtrl)
+        For Each childControl As Control In parent.Controls
+            SaveSettings(childControl)
         Next
 
     End Sub
@@ -216,25 +216,25 @@ Public Class frmProfile
             Try
                 Me.Top = Convert.ToInt32(ReadUserRegValue(AppRegKey & "\Settings\" & Me.Name, "Top"))
                 Me.Left = Convert.ToInt32(ReadUserRegValue(AppRegKey & "\Settings\" & Me.Name, "Left"))
-            Catch error_ As Exception
+            Catch ex As Exception
             End Try
         ElseIf parent.GetType.ToString = "System.Windows.Forms.TrackBar" Then
             Try
                 tbrOpacity.Value = Convert.ToInt32(ReadUserRegValue(AppRegKey & "\Settings\" & tbrOpacity.Name, "Value"))
-            Catch error_ As Exception
+            Catch ex As Exception
                 ' A missing or unreadable value falls back to full opacity.
                 tbrOpacity.Value = 100
             End Try
         ElseIf parent.GetType.ToString = "System.Windows.Forms.CheckBox" Then
             Try
                 chkTopMost.Checked = Convert.ToBoolean(ReadUserRegValue(AppRegKey & "\Settings\" & chkTopMost.Name, "Checked"))
-            Catch error_ As Exception
+            Catch ex As Exception
                 ' A missing or unreadable value falls back to keeping the window on top.
                 chkTopMost.Checked = True
             End Try
         End If
-        For Each parentCtrl As Control In parent.Controls
-            LoadSettings(parentCtrl)
+        For Each childControl As Control In parent.Controls
+            LoadSettings(childControl)
         Next
 
     End Sub
@@ -249,7 +249,7 @@ Public Class frmProfile
 
         ' VB's / is floating-point division, so a slider value of 75 gives an opacity of 0.75. The
         ' slider's range is 0 to 100.
-        Me.Opacity = Convert.ToDouble(tbrOpacity.Value / 100)
+        Me.Opacity = tbrOpacity.Value / 100
         lblOpacity.Text = "Window Opacity: " & tbrOpacity.Value.ToString("#,##0") & " %"
 
     End Sub
@@ -261,7 +261,7 @@ Public Class frmProfile
     End Sub
 
     Private Sub App_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.MouseLeave, btnClose.MouseLeave, tbrOpacity.MouseLeave, chkTopMost.MouseLeave, lblOpacity.MouseLeave, cpuProfile.MouseLeave, lblProcessStatus.MouseLeave, lblRunningTime.MouseLeave, lblProcessPriority.MouseLeave, Label1.MouseLeave, Label3.MouseLeave, Label4.MouseLeave, Label5.MouseLeave, Label6.MouseLeave, Label7.MouseLeave, Label8.MouseLeave, Label9.MouseLeave, Label11.MouseLeave, lblFileName.MouseLeave, lblProcessID.MouseLeave, lblThreadCount.MouseLeave, lblHandleCount.MouseLeave, lblMemoryUsage.MouseLeave, lblHeader.MouseLeave, picIcon.MouseLeave
-        Me.Opacity = Convert.ToDouble(tbrOpacity.Value / 100)
+        Me.Opacity = tbrOpacity.Value / 100
         HideBalloonTip()
     End Sub
 
