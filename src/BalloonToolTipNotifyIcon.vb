@@ -4,9 +4,9 @@ Imports System.ComponentModel
 
 Friend Class BalloonToolTipNotifyIcon
     <Description("Displays a notification balloon associated with the specified NotifyIcon control.")> _
-    Public Shared Sub DisplayBalloon(ByRef NotifyIcon As NotifyIcon, ByVal BalloonTitle As String, ByVal BaloonText As String, ByVal MessageType As BalloonMessageTypes)
+    Public Shared Sub DisplayBalloon(ByRef NotifyIcon As NotifyIcon, ByVal BalloonTitle As String, ByVal BalloonText As String, ByVal MessageType As BalloonMessageTypes)
         ' Acquire the HWND of the NotifyIcon control.
-        Dim ThisType As Type, NotifyIconHWND As IntPtr, NotifyIconID As Integer, ReturnCode As Integer, NotifyIconData As New NOTIFYICONDATA
+        Dim ThisType As Type, NotifyIconHWND As IntPtr, NotifyIconID As Integer, NotifyIconData As New NOTIFYICONDATA
         ' Where the private fields or shell32 are missing, no balloon is shown.
         Try
             ThisType = GetType(NotifyIcon)
@@ -20,13 +20,13 @@ Friend Class BalloonToolTipNotifyIcon
                 .szTip = ""
                 .dwState = 0
                 .dwStateMask = 0
-                .hIcon = New IntPtr(0)
+                .hIcon = IntPtr.Zero
                 .uCallbackMessage = New IntPtr(512)
                 ' The shell finds the icon by the pair hwnd and uID, so both must match the values
                 ' NotifyIcon registered.
                 .uID = NotifyIconID
                 .hwnd = NotifyIconHWND
-                .szInfo = BaloonText
+                .szInfo = BalloonText
                 .szInfoTitle = BalloonTitle
                 ' Set the flags to NIF_INFO (0x00000010) since we want to change just the 
                 ' balloon tooltip. This setting is important as it ensures that only the Balloon
@@ -40,14 +40,14 @@ Friend Class BalloonToolTipNotifyIcon
                 .uTimeout = 5
             End With
             ' Call Shell_NotifyIcon to update the tooltip balloon.
-            ReturnCode = Shell_NotifyIconA(NIM_MODIFY, NotifyIconData)
+            Shell_NotifyIconA(NIM_MODIFY, NotifyIconData)
         Catch
         End Try
     End Sub
     <Description("Hides any notification balloon associated with the specified NotifyIcon control.")> _
     Public Shared Sub HideBalloon(ByRef NotifyIcon As NotifyIcon)
         ' Acquire the HWND of the NotifyIcon control.
-        Dim ThisType As Type, NotifyIconHWND As IntPtr, NotifyIconID As Integer, ReturnCode As Integer, NotifyIconData As New NOTIFYICONDATA
+        Dim ThisType As Type, NotifyIconHWND As IntPtr, NotifyIconID As Integer, NotifyIconData As New NOTIFYICONDATA
         ThisType = GetType(NotifyIcon)
         NotifyIconHWND = CType(ThisType.GetField("window", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(NotifyIcon), NativeWindow).Handle
         NotifyIconID = CInt(ThisType.GetField("id", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(NotifyIcon))
@@ -56,7 +56,7 @@ Friend Class BalloonToolTipNotifyIcon
             .szTip = ""
             .dwState = 0
             .dwStateMask = 0
-            .hIcon = New IntPtr(0)
+            .hIcon = IntPtr.Zero
             .uCallbackMessage = New IntPtr(512)
             .uID = NotifyIconID
             .hwnd = NotifyIconHWND
@@ -72,7 +72,7 @@ Friend Class BalloonToolTipNotifyIcon
         End With
         ' Call Shell_NotifyIcon to hide the balloon tooltip. This is done
         ' by passing empty strings for the Balloon tip's "title" and "text".
-        ReturnCode = Shell_NotifyIconA(NIM_MODIFY, NotifyIconData)
+        Shell_NotifyIconA(NIM_MODIFY, NotifyIconData)
     End Sub
     <Description("Returns a class that will raise events related to the specified NotifyIcon balloon events.")> _
     Public Shared Function HookBalloonEvents(ByVal NotifyIcon As NotifyIcon) As NotifyIconBubble
