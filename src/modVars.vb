@@ -243,7 +243,6 @@ Module modVars
     ''' </summary>
     Friend Sub InitializeNetworks()
 
-        Dim rtnVal As Integer
         Dim bufferLen As Integer
 
         Dim buffer() As Byte
@@ -255,7 +254,7 @@ Module modVars
         ' dropped.
         If Not adapters Is Nothing Then
             For i As Integer = 0 To adapters.Length - 1
-                adapters(i).dispose()
+                adapters(i).Dispose()
             Next
             System.Array.Clear(adapters, 0, adapters.Length)
             adapters = Nothing
@@ -678,7 +677,7 @@ Friend Class Adapter
     ''' Closes and disposes both counters and clears every field, so the object cannot be used
     ''' afterwards.
     ''' </summary>
-    Public Sub dispose()
+    Public Sub Dispose()
         Me.Description = Nothing
         Me.PerformanceCounterSent.Close()
         Me.PerformanceCounterSent.Dispose()
