@@ -17,9 +17,9 @@ Partial Class frmConfigWizard
         ' An alpha of 200 out of 255 keeps the caption colours slightly translucent over the
         ' banner background.
         Const opacityLevel As Integer = 200
-        Dim color1 As Color = Color.FromArgb(opacityLevel, _
+        Dim startColor As Color = Color.FromArgb(opacityLevel, _
             SystemColors.InactiveCaption)
-        Dim color2 As Color = Color.FromArgb(opacityLevel, _
+        Dim midColor As Color = Color.FromArgb(opacityLevel, _
             SystemColors.ActiveCaption)
 
         ' There are three stops: the inactive caption colour at the top, the active caption colour
@@ -27,9 +27,9 @@ Partial Class frmConfigWizard
         ' 50-pixel banner, the active colour peaks about 12.5 pixels from the top.
         blend = New ColorBlend(3)
 
-        blend.Colors(0) = color1
-        blend.Colors(1) = color2
-        blend.Colors(2) = color1
+        blend.Colors(0) = startColor
+        blend.Colors(1) = midColor
+        blend.Colors(2) = startColor
 
         blend.Positions(0) = 0.0F
         blend.Positions(1) = 0.25F
@@ -78,16 +78,16 @@ Partial Class frmConfigWizard
         ' The same gradient setup as picBanner_SystemColorsChanged. Keep the alpha, stops and
         ' positions identical in both places.
         Const opacityLevel As Integer = 200
-        Dim color1 As Color = Color.FromArgb(opacityLevel, _
+        Dim startColor As Color = Color.FromArgb(opacityLevel, _
             SystemColors.InactiveCaption)
-        Dim color2 As Color = Color.FromArgb(opacityLevel, _
+        Dim midColor As Color = Color.FromArgb(opacityLevel, _
             SystemColors.ActiveCaption)
 
         blend = New ColorBlend(3)
 
-        blend.Colors(0) = color1
-        blend.Colors(1) = color2
-        blend.Colors(2) = color1
+        blend.Colors(0) = startColor
+        blend.Colors(1) = midColor
+        blend.Colors(2) = startColor
 
         blend.Positions(0) = 0.0F
         blend.Positions(1) = 0.25F
@@ -261,8 +261,8 @@ Partial Class frmConfigWizard
         If Not mainForm Is Nothing Then
             mainForm.TopMost = True
         End If
-        ' The shown code sets reset for the unit and the display-detail settings, but not for
-        ' balloon tips or opacity.
+        ' reset rebuilds the tree for the unit and the display-detail settings; balloon tips and
+        ' opacity need no rebuild.
         reset = True
 
         Me.Close()
@@ -390,7 +390,7 @@ Partial Class frmConfigWizard
         If Not mainForm Is Nothing Then
             ' VB's / operator on two Integers returns a Double. For example 45 / 100 gives 0.45,
             ' which fits Form.Opacity's 0.0 to 1.0 range.
-            mainForm.Opacity = (tbrOpacity.Value / 100)
+            mainForm.Opacity = tbrOpacity.Value / 100
         End If
         lblOpacity.Text = "Window Opacity: " & tbrOpacity.Value.ToString("#,##0") & " %"
 

@@ -17,16 +17,15 @@ Public Class frmMain
 		Application.EnableVisualStyles()
 		Application.DoEvents()
 
-		Dim colorStart As Color = Color.Transparent, colorEnd As Color = Color.Transparent
 		' The gradient runs from InactiveCaption at the top and bottom to ActiveCaption at 25% of
 		' the height, at alpha 200. Both colours are reread so the banner follows the new theme.
-		colorStart = Color.FromArgb(200, SystemColors.InactiveCaption)
-		colorEnd = Color.FromArgb(200, SystemColors.ActiveCaption)
+		Dim startColor As Color = Color.FromArgb(200, SystemColors.InactiveCaption)
+		Dim midColor As Color = Color.FromArgb(200, SystemColors.ActiveCaption)
 
 		blend = New Drawing2D.ColorBlend(3)
-		blend.Colors(0) = colorStart
-		blend.Colors(1) = colorEnd
-		blend.Colors(2) = colorStart
+		blend.Colors(0) = startColor
+		blend.Colors(1) = midColor
+		blend.Colors(2) = startColor
 		blend.Positions(0) = 0.0F
 		blend.Positions(1) = 0.25F
 		blend.Positions(2) = 1.0F
@@ -125,15 +124,13 @@ Public Class frmMain
 			trayIcons(i) = New Icon(Application.StartupPath & "\PCS2005" + (i + 1).ToString & ".ico")
 		Next
 
-		Dim colorStart As Color = Color.Transparent, colorEnd As Color = Color.Transparent
-
-		colorStart = Color.FromArgb(200, SystemColors.InactiveCaption)
-		colorEnd = Color.FromArgb(200, SystemColors.ActiveCaption)
+		Dim startColor As Color = Color.FromArgb(200, SystemColors.InactiveCaption)
+		Dim midColor As Color = Color.FromArgb(200, SystemColors.ActiveCaption)
 
 		blend = New Drawing2D.ColorBlend(3)
-		blend.Colors(0) = colorStart
-		blend.Colors(1) = colorEnd
-		blend.Colors(2) = colorStart
+		blend.Colors(0) = startColor
+		blend.Colors(1) = midColor
+		blend.Colors(2) = startColor
 		blend.Positions(0) = 0.0F
 		blend.Positions(1) = 0.25F
 		blend.Positions(2) = 1.0F
@@ -318,7 +315,7 @@ Public Class frmMain
 		Dim myProcesses As Process()
 		Dim sortedProcesses As New ArrayList
 		Dim mySortedList As New ArrayList
-		Dim start, i As Integer
+		Dim j, i As Integer
 		Dim k As Integer
 		Dim processFound As Boolean
 
@@ -333,19 +330,19 @@ Public Class frmMain
 		For i = 0 To sortedProcesses.Count - 1
 			myProcesses = Process.GetProcessesByName(sortedProcesses(i).ToString())
 
-			For start = 0 To myProcesses.Length - 1
+			For j = 0 To myProcesses.Length - 1
 				processFound = False
 
-				If start = 0 Then
-					mySortedList.Add(myProcesses(start))
+				If j = 0 Then
+					mySortedList.Add(myProcesses(j))
 				Else
 					For k = 0 To mySortedList.Count - 1
 						' Instances of one name are kept ordered by start time, oldest first. A
 						' new instance goes in front of the first one that started later. One whose
 						' start time can't be read is compared with no other and goes last.
 						Try
-							If DirectCast(mySortedList.Item(k), System.Diagnostics.Process).StartTime > myProcesses(start).StartTime Then
-								mySortedList.Insert(mySortedList.IndexOf(mySortedList(k)), myProcesses(start))
+							If DirectCast(mySortedList.Item(k), System.Diagnostics.Process).StartTime > myProcesses(j).StartTime Then
+								mySortedList.Insert(mySortedList.IndexOf(mySortedList(k)), myProcesses(j))
 								processFound = True
 								Exit For
 							End If
@@ -353,20 +350,20 @@ Public Class frmMain
 						End Try
 					Next
 
-					If Not processFound Then mySortedList.Add(myProcesses(start))
+					If Not processFound Then mySortedList.Add(myProcesses(j))
 				End If
-			Next start
+			Next j
 
 			' Add a menu item for each process instance
 			Dim mnuIndex As Integer = 0
 
-			For start = 0 To mySortedList.Count - 1
-				If Not DirectCast(mySortedList.Item(start), System.Diagnostics.Process).MainWindowTitle Is Nothing AndAlso Not DirectCast(mySortedList.Item(start), System.Diagnostics.Process).MainWindowTitle.Trim = "" Then
-					caption = DirectCast(mySortedList.Item(start), System.Diagnostics.Process).ProcessName & " - PID: " & DirectCast(mySortedList.Item(start), System.Diagnostics.Process).Id & " - " & DirectCast(mySortedList.Item(start), System.Diagnostics.Process).MainWindowTitle.ToString
+			For j = 0 To mySortedList.Count - 1
+				If Not DirectCast(mySortedList.Item(j), System.Diagnostics.Process).MainWindowTitle Is Nothing AndAlso Not DirectCast(mySortedList.Item(j), System.Diagnostics.Process).MainWindowTitle.Trim = "" Then
+					caption = DirectCast(mySortedList.Item(j), System.Diagnostics.Process).ProcessName & " - PID: " & DirectCast(mySortedList.Item(j), System.Diagnostics.Process).Id & " - " & DirectCast(mySortedList.Item(j), System.Diagnostics.Process).MainWindowTitle.ToString
 				Else
 					' The trailing space keeps the PID parser working: without a space after the
 					' number, IndexOf(" ") returns -1 and Substring throws.
-					caption = DirectCast(mySortedList.Item(start), System.Diagnostics.Process).ProcessName & " - PID: " & DirectCast(mySortedList.Item(start), System.Diagnostics.Process).Id & " "
+					caption = DirectCast(mySortedList.Item(j), System.Diagnostics.Process).ProcessName & " - PID: " & DirectCast(mySortedList.Item(j), System.Diagnostics.Process).Id & " "
 				End If
 
 				mnuItem = New MenuItem(caption, New EventHandler(AddressOf Me.mnuProfileItem_Click))
@@ -602,7 +599,7 @@ Public Class frmMain
 				'UPDATE API TYPE STRUCTURE
 				'ALWAYS set the length before calling the API Function
 				'if you don't you will not receive any usefull information
-				memoryStructure.dwLength = UInt32.Parse(Convert.ToString(64))
+				memoryStructure.dwLength = 64
 				GlobalMemoryStatusEx(memoryStructure)
 
 				nodeCaption = "Memory load: " & memoryStructure.dwMemoryLoad.ToString("#,##0") & "%"
@@ -677,7 +674,7 @@ Public Class frmMain
 					'UPDATE API TYPE STRUCTURE
 					'ALWAYS set the length before calling the API Function
 					'if you don't you will not receive any usefull information
-					memoryStructure.dwLength = UInt32.Parse(Convert.ToString(64))
+					memoryStructure.dwLength = 64
 					GlobalMemoryStatusEx(memoryStructure)
 				End If
 
@@ -1066,7 +1063,7 @@ Public Class frmMain
 		' -------------------------------------------
 		If showCPU Then
 			Try
-				Dim cpuNumber As Single
+				Dim cpuUsage As Single
 
 				If DoReset Then InitializeCPUs()
 
@@ -1078,14 +1075,14 @@ Public Class frmMain
 
 				For j As Integer = 0 To cpuCounters.Length - 1
 					Try
-						cpuNumber = cpuCounters(j).NextValue
-						total += cpuNumber
-						nodeCaption = "CPU #" & CInt(j + 1) & ": " & cpuNumber.ToString("#,##0.00") & "%"
+						cpuUsage = cpuCounters(j).NextValue
+						total += cpuUsage
+						nodeCaption = "CPU #" & (j + 1) & ": " & cpuUsage.ToString("#,##0.00") & "%"
 					Catch
 						' A counter that throws is coloured as 100% but adds nothing to total. The
 						' average below still divides by every counter.
-						cpuNumber = 100
-						nodeCaption = "CPU #" & CInt(j + 1) & ": Unavailable"
+						cpuUsage = 100
+						nodeCaption = "CPU #" & (j + 1) & ": Unavailable"
 					End Try
 
 					' Per-CPU child nodes appear only with more than one counter. Slot 0 is the
@@ -1098,7 +1095,7 @@ Public Class frmMain
 						End If
 
 						nodeCPU(j + 1).Text = nodeCaption
-						nodeCPU(j + 1).ForeColor = ChangeColor(Convert.ToInt32(cpuNumber))
+						nodeCPU(j + 1).ForeColor = ChangeColor(Convert.ToInt32(cpuUsage))
 					End If
 				Next
 
@@ -1196,10 +1193,10 @@ Public Class frmMain
 		' each refresh rather than its start.
 		timer.Stop()
 
-		Dim processIdentity As Process = Process.GetCurrentProcess()
+		Dim currentProcess As Process = Process.GetCurrentProcess()
 		' 10485760 bytes is 10 * 1024 * 1024, a 10 MB working-set cap applied on every tick.
 		Try
-			processIdentity.MaxWorkingSet = New IntPtr(10485760)
+			currentProcess.MaxWorkingSet = New IntPtr(10485760)
 		Catch
 		End Try
 		UpdateNodes(reset)

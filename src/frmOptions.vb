@@ -575,7 +575,7 @@ Public Class frmOptions
         ' VB "/" divides as floating point, so a slider value of 75 gives 0.75. The 0 to 100
         ' slider range maps onto the 0.0 to 1.0 Opacity range, and 0 makes the main window fully
         ' transparent.
-        mainForm.Opacity = Convert.ToDouble(tbrOpacity.Value / 100)
+        mainForm.Opacity = tbrOpacity.Value / 100
         ' "#,##0" shows a whole number with group separators, so a value of 85 reads "Window
         ' Opacity: 85 %", matching the text Load builds.
         lblOpacity.Text = "Window Opacity: " & tbrOpacity.Value.ToString("#,##0") & " %"
