@@ -103,7 +103,7 @@ Public Class RulesTests
 
         Assert.Equal("Net[1] A_B_C", adapter.PerformanceCounterSent.InstanceName)
         Assert.Equal("Net[1] A_B_C", adapter.PerformanceCounterReceived.InstanceName)
-        adapter.dispose()
+        adapter.Dispose()
     End Sub
 
     <Fact>
