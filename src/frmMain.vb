@@ -321,7 +321,11 @@ Public Class frmMain
 
 		' Add each distinct process name to sortedProcesses's ArrayList
 		For i = 0 To procs.Length - 1
-			If sortedProcesses.IndexOf(procs(i).ProcessName) = -1 Then sortedProcesses.Add(procs(i).ProcessName)
+			' A process that ended after the list was taken has no name to read and is left out.
+			Try
+				If sortedProcesses.IndexOf(procs(i).ProcessName) = -1 Then sortedProcesses.Add(procs(i).ProcessName)
+			Catch
+			End Try
 		Next i
 
 		sortedProcesses.Sort()
