@@ -38,7 +38,12 @@ Partial Public Class CPUProfile
             If Not _performanceCounter Is Nothing Then _performanceCounter.Dispose()
             _process = value
             ' The instance name depends on the process, so the counter is rebuilt for the new one.
-            _performanceCounter = New PerformanceCounter("Process", "% Processor Time", Me.GetInstance())
+            ' Where no instance is found there is no counter, and timer_Tick reads 0 and retries.
+            Try
+                _performanceCounter = New PerformanceCounter("Process", "% Processor Time", Me.GetInstance())
+            Catch
+                _performanceCounter = Nothing
+            End Try
         End Set
     End Property
 

@@ -98,6 +98,27 @@ Public Class RulesTests
     End Sub
 
     <Fact>
+    Public Sub AProcessWithNoCounterInstanceIsStillProfiledAndItsGraphReadsZero()
+        ' An ended process has no name left to look up, so no counter instance is found for it.
+        Dim ended As Process = Process.Start("true")
+        ended.WaitForExit()
+        Dim profile As CPUProfile = Nothing
+        OnUI(Sub() profile = New CPUProfile)
+        Try
+            OnUI(Sub() profile.Process = ended)
+            For tick As Integer = 1 To 2
+                Run(profile, "timer_Tick", Nothing, EventArgs.Empty)
+            Next
+
+            Assert.Same(ended, profile.Process)
+            Dim data() As Double = CType(GetType(CPUProfile).GetField("_data", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(profile), Double())
+            Assert.Equal({0.0, 0.0}, data.Take(2))
+        Finally
+            OnUI(Sub() profile.Dispose())
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AdapterCounterInstanceNamesReplaceSlashesAndParentheses()
         Dim adapter As New Adapter("Net(1) A/B\C")
 
